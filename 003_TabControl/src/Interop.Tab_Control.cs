@@ -1,0 +1,278 @@
+namespace Tab_Control
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    using stdole;
+
+    /// <summary>
+    /// Layout mirrors the COM type library record: the string crosses as a BSTR and the short
+    /// follows it at 4-byte packing, so field order, types and Pack must not change or the native
+    /// side reads the wrong offsets.
+    /// </summary>
+    [Guid("2D1E9E63-36CD-4888-91E1-F69C8FAA5D40"), StructLayout(LayoutKind.Sequential, Pack=4)]
+    public struct ControlDetails
+    {
+        [MarshalAs(UnmanagedType.BStr)]
+        public string ControlID;
+        /// <summary>
+        /// A 16-bit short, matching the native integer width; widening it to int would shift the
+        /// record size seen by COM.
+        /// </summary>
+        public short TabStop;
+    }
+
+    [Guid("9EDF2BA9-19EB-4AA6-BA55-69CE4F4CE1FB")]
+    public enum PictureAlign
+    {
+        xAlignLeftEdge,
+        xAlignRightEdge,
+        xAlignLeftOfCaption,
+        xAlignRightOfCaption
+    }
+
+    [Guid("0981E064-D47F-4538-8AD7-691F0F3F42FC")]
+    public enum PictureSize
+    {
+        xSizeSmall,
+        xSizeLarge
+    }
+
+    [Guid("D69D5A62-D72B-4859-ABDB-4A576D86FE7E")]
+    public enum Style
+    {
+        xStyleTabbedDialog,
+        xStylePropertyPages
+    }
+
+    [Guid("7BFC8026-A2C6-4CE0-8D6E-28E7A4C61757")]
+    public enum Theme
+    {
+        xThemeWin9x,
+        xThemeWinXP,
+        xThemeVisualStudio2003,
+        xThemeRoundTabs,
+        xThemeOwnerDrawn
+    }
+
+    /// <summary>
+    /// Runtime-callable wrapper for the native tab control class. ComImport makes the runtime
+    /// create the object through COM with this CLSID instead of constructing it in managed code, so
+    /// the class carries no managed method bodies.
+    /// </summary>
+    [
+    ComImport, 
+    Guid("8C26676F-C860-4F15-8207-646148C070CE"), 
+    TypeLibType((short)32), 
+    ClassInterface((short)0), 
+    ComSourceInterfaces("Tab_Control.__XTab\0\0")
+    ]
+    public class XTabClass : _XTab, XTab, __XTab_Event
+    {
+        // Methods
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002e)]
+        public virtual extern bool get_Enabled();
+        /// <summary>
+        /// Every setter takes its value by ref because the type library declares the parameter
+        /// ByRef; the native side may overwrite it, so callers should pass a local copy rather than
+        /// a field they rely on.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002e)]
+        public virtual extern void set_Enabled([In, Out] ref bool p0);
+        /// <summary>
+        /// Getter and setter share one DispId, which is how COM pairs them into a single property;
+        /// giving them different ids would split the property for late-bound callers.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002d)]
+        public virtual extern short get_TabCount();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002d)]
+        public virtual extern void set_TabCount([In, Out] ref short p0);
+        /// <summary>
+        /// TypeLibFunc 0x200 marks ActiveTab as the control's default member, so late-bound code
+        /// that reads the object without a member name gets this value.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(0x200)]
+        public virtual extern short get_ActiveTab();
+        /// <summary>
+        /// Tab indexes are 16-bit shorts, so a managed int must be narrowed before the call, and
+        /// values above 32767 cannot be passed.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(0x200)]
+        public virtual extern void set_ActiveTab([In, Out] ref short p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002b)]
+        public virtual extern Style get_TabStyle();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002b)]
+        public virtual extern void set_TabStyle([In, Out] ref Style p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002a)]
+        public virtual extern Theme get_TabTheme();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002a)]
+        public virtual extern void set_TabTheme([In, Out] ref Theme p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030029)]
+        public virtual extern short get_ActiveTabHeight();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030029)]
+        public virtual extern void set_ActiveTabHeight([In, Out] ref short p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030028)]
+        public virtual extern short get_InActiveTabHeight();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030028)]
+        public virtual extern void set_InActiveTabHeight([In, Out] ref short p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030027)]
+        public virtual extern bool get_ShowFocusRect();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030027)]
+        public virtual extern void set_ShowFocusRect([In, Out] ref bool p0);
+        /// <summary>
+        /// Colours are OLE_COLOR values carried as uint. The same 32 bits either hold an RGB value
+        /// or a system-colour reference, so converting to or from System.Drawing.Color should go
+        /// through the OLE colour translation, not a plain ARGB cast.
+        /// </summary>
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030026)]
+        public virtual extern uint get_ActiveTabBackStartColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030026)]
+        public virtual extern void set_ActiveTabBackStartColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030025)]
+        public virtual extern uint get_ActiveTabBackEndColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030025)]
+        public virtual extern void set_ActiveTabBackEndColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030024)]
+        public virtual extern uint get_InActiveTabBackStartColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030024)]
+        public virtual extern void set_InActiveTabBackStartColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030023)]
+        public virtual extern uint get_InActiveTabBackEndColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030023)]
+        public virtual extern void set_InActiveTabBackEndColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030022)]
+        public virtual extern uint get_ActiveTabForeColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030022)]
+        public virtual extern void set_ActiveTabForeColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030021)]
+        public virtual extern uint get_InActiveTabForeColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030021)]
+        public virtual extern void set_InActiveTabForeColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        /// <summary>
+        /// Fonts cross as the stdole font interface, not System.Drawing.Font; a managed font must
+        /// be converted to an OLE font object before it can be assigned.
+        /// </summary>
+        [return: MarshalAs(UnmanagedType.Interface)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030020)]
+        public virtual extern StdFont get_ActiveTabFont();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030020)]
+        public virtual extern void set_ActiveTabFont([In, Out, MarshalAs(UnmanagedType.Interface)] ref StdFont p0);
+        [return: MarshalAs(UnmanagedType.Interface)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001f)]
+        public virtual extern StdFont get_InActiveTabFont();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001f)]
+        public virtual extern void set_InActiveTabFont([In, Out, MarshalAs(UnmanagedType.Interface)] ref StdFont p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001e)]
+        public virtual extern uint get_OuterBorderColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001e)]
+        public virtual extern void set_OuterBorderColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001d)]
+        public virtual extern uint get_TopLeftInnerBorderColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001d)]
+        public virtual extern void set_TopLeftInnerBorderColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001c)]
+        public virtual extern uint get_BottomRightInnerBorderColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001c)]
+        public virtual extern void set_BottomRightInnerBorderColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001b)]
+        public virtual extern uint get_TabStripBackColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001b)]
+        public virtual extern void set_TabStripBackColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001a)]
+        public virtual extern uint get_DisabledTabBackColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803001a)]
+        public virtual extern void set_DisabledTabBackColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030019)]
+        public virtual extern uint get_DisabledTabForeColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030019)]
+        public virtual extern void set_DisabledTabForeColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        /// <summary>
+        /// Per-tab properties take the tab index as their first argument, so each tab is addressed
+        /// by index; the valid range is set by the native control and TabCount.
+        /// </summary>
+        [return: MarshalAs(UnmanagedType.BStr)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030018)]
+        public virtual extern string get_TabCaption([In, Out] ref short iTabIndex);
+        /// <summary>
+        /// The index is passed by ref as well, so it may hold a different value after the call;
+        /// reuse it only after resetting it.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030018)]
+        public virtual extern void set_TabCaption([In, Out] ref short iTabIndex, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string p1);
+        /// <summary>
+        /// Pictures cross as the stdole picture interface; a managed Image has to be converted to
+        /// an OLE picture before assignment.
+        /// </summary>
+        [return: MarshalAs(UnmanagedType.Interface)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030017)]
+        public virtual extern StdPicture get_TabPicture([In, Out] ref short iTabIndex);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030017)]
+        public virtual extern void set_TabPicture([In, Out] ref short iTabIndex, [In, Out, MarshalAs(UnmanagedType.Interface)] ref StdPicture p1);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030016)]
+        public virtual extern bool get_TabEnabled([In, Out] ref short iTabIndex);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030016)]
+        public virtual extern void set_TabEnabled([In, Out] ref short iTabIndex, [In, Out] ref bool p1);
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030015)]
+        public virtual extern uint get_HoverColorInverted();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030015)]
+        public virtual extern void set_HoverColorInverted([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        /// <summary>
+        /// XRadius and YRadius are separate 16-bit values, so the horizontal and vertical rounding
+        /// of corners can differ.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030014)]
+        public virtual extern short get_XRadius();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030014)]
+        public virtual extern void set_XRadius([In, Out] ref short p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030013)]
+        public virtual extern short get_YRadius();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030013)]
+        public virtual extern void set_YRadius([In, Out] ref short p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030012)]
+        public virtual extern PictureAlign get_PictureAlign();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030012)]
+        public virtual extern void set_PictureAlign([In, Out] ref PictureAlign p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030011)]
+        public virtual extern PictureSize get_PictureSize();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030011)]
+        public virtual extern void set_PictureSize([In, Out] ref PictureSize p0);
+        /// <summary>
+        /// PictureMaskColor only takes effect together with UseMaskColor; setting the colour alone
+        /// leaves the flag as it was.
+        /// </summary>
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030010)]
+        public virtual extern uint get_PictureMaskColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x68030010)]
+        public virtual extern void set_PictureMaskColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803000f)]
+        public virtual extern bool get_UseMaskColor();
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803000f)]
+        public virtual extern void set_UseMaskColor([In, Out] ref bool p0);
+        /// <summary>
+        /// Takes the image list as a late-bound IDispatch, so any COM object exposing the expected
+        /// members can be passed; a managed ImageList has no such dispatch interface.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030032)]
+        public virtual extern void CopyTabImagesFromImageList([In, Out, MarshalAs(UnmanagedType.IDispatch)] ref object oIml);
+        /// <summary>
+        /// Puts every colour property back to the control's own defaults in one call, overwriting
+        /// any colours set through the setters above.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030033)]
+        public virtual extern void ResetAllColors();
+    }
+}
