@@ -22,29 +22,57 @@ namespace Tab_Control
         public short TabStop;
     }
 
+    ///<summary>Picture Alignment Constants.</summary>
     [Guid("9EDF2BA9-19EB-4AA6-BA55-69CE4F4CE1FB")]
     public enum PictureAlign
     {
         xAlignLeftEdge,
         xAlignRightEdge,
         xAlignLeftOfCaption,
-        xAlignRightOfCaption
+        xAlignRightOfCaption,
+        ///<summary>Picture aligned in the upper-left corner.</summary>
+        paTopLeft = 0,
+        ///<summary>Picture aligned in the lower-left corner.</summary>
+        paBottomLeft = 1,
+        ///<summary>Picture aligned in the upper-right corner.</summary>
+        paTopRight = 2,
+        ///<summary>Picture aligned in the lower-right corner.</summary>
+        paBottomRight = 3,
+        ///<summary>Picture shown left of the tab's text.</summary>
+        paIconBesideText = 5,
     }
 
+    ///<summary>Picture Size Constants.</summary>
     [Guid("0981E064-D47F-4538-8AD7-691F0F3F42FC")]
     public enum PictureSize
     {
         xSizeSmall,
-        xSizeLarge
+        xSizeLarge,
+        ///<summary>Small picture size, 16x16 pixels.</summary>
+        psSmallPicture = 0,
+        ///<summary>Large picture size, 32x32 pixels.</summary>
+        psLargePicture = 1,
+        ///<summary>Custom picture size.  x and y radius determin picture size.</summary>
+        psCustomPicture = 2,
     }
 
+    ///<summary>Tab orientation constants (use with the TabStyle property).</summary>
     [Guid("D69D5A62-D72B-4859-ABDB-4A576D86FE7E")]
     public enum Style
     {
         xStyleTabbedDialog,
-        xStylePropertyPages
+        xStylePropertyPages,
+        ///<summary>Top oriented Tab.</summary>
+        tabsTopDefault = 0,
+        ///<summary>Bottom oriented Tab.</summary>
+        tabsBottom = 1,
+        ///<summary>Left oriented Tab.</summary>
+        tabsLeft = 2,
+        ///<summary>Right oriented Tab.</summary>
+        tabsRight = 3,
     }
 
+    ///<summary>Tab theme constants (use with the TabTheme property).</summary>
     [Guid("7BFC8026-A2C6-4CE0-8D6E-28E7A4C61757")]
     public enum Theme
     {
@@ -52,7 +80,41 @@ namespace Tab_Control
         xThemeWinXP,
         xThemeVisualStudio2003,
         xThemeRoundTabs,
-        xThemeOwnerDrawn
+        xThemeOwnerDrawn,
+        ///<summary>Visual Student Theme.</summary>
+        XPThemeStudent = 0,
+        /// <summary>
+        /// Luna blue theme. The number, not the name, crosses COM through set_TabTheme and
+        /// get_TabTheme, so this value must stay 1. If it is renumbered, the control gets a
+        /// different theme than the one asked for. A value read back from get_TabTheme is cast to
+        /// this enum as it comes. A number the control returns that is not listed here still
+        /// arrives, just without a name.
+        /// </summary>
+        XPThemeLunaBlue = 1,
+        /// <summary>
+        /// Whidbey theme. This value must stay 2 for the same reason: the control reads the
+        /// integer, not the member name. Reordering these members without keeping their explicit
+        /// values would shift every theme after this one.
+        /// </summary>
+        XPThemeWhidbey = 2,
+        /// <summary>
+        /// Office XP theme. Its value of 3 is followed by OfficeXPThemeSlim at 5; the value 4
+        /// between them is xThemeOwnerDrawn's.
+        /// ResetAllColors resets the colours to the defaults of whichever theme is set, so changing
+        /// this value also changes which defaults it applies.
+        /// </summary>
+        OfficeXPTheme = 3,
+        ///<summary>Office XP Theme, Slim Scroll Buttons.</summary>
+        OfficeXPThemeSlim = 5,
+    }
+
+    /// <summary>
+    /// The coclass interface: code names the control by this type, and CoClass makes the runtime
+    /// create XTabClass for it; the events come from __XTab_Event.
+    /// </summary>
+    [ComImport, Guid("B49B1414-5278-43C2-9A5E-63F75A1C6795"), CoClass(typeof(XTabClass))]
+    public interface XTab : _XTab, __XTab_Event
+    {
     }
 
     /// <summary>
@@ -274,5 +336,22 @@ namespace Tab_Control
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030033)]
         public virtual extern void ResetAllColors();
+
+        // Events
+        public virtual extern event __XTab_BeforeTabSwitchEventHandler BeforeTabSwitch;
+        public virtual extern event __XTab_TabSwitchEventHandler TabSwitch;
+        public virtual extern event __XTab_ClickEventHandler Click;
+        public virtual extern event __XTab_DblClickEventHandler DblClick;
+        public virtual extern event __XTab_KeyDownEventHandler KeyDown;
+        public virtual extern event __XTab_KeyUpEventHandler KeyUp;
+        public virtual extern event __XTab_KeyPressEventHandler KeyPress;
+        public virtual extern event __XTab_MouseDownEventHandler MouseDown;
+        public virtual extern event __XTab_MouseMoveEventHandler MouseMove;
+        public virtual extern event __XTab_MouseUpEventHandler MouseUp;
+        public virtual extern event __XTab_AfterCompleteInitEventHandler AfterCompleteInit;
+        public virtual extern event __XTab_DrawBackgroundEventHandler DrawBackground;
+        public virtual extern event __XTab_DrawTabsEventHandler DrawTabs;
+        public virtual extern event __XTab_DrawOnActiveTabChangeEventHandler DrawOnActiveTabChange;
+        public virtual extern event __XTab_ShowHideFocusEventHandler ShowHideFocus;
     }
 }
