@@ -54,20 +54,7 @@ namespace TabControl.Tests
             tab.MouseMoveEvent += (sender, e) => { e.button = 4; e.shift = 5; e.x = 3; e.y = 4; };
             tab.MouseUpEvent += (sender, e) => { e.button = 6; e.shift = 7; e.x = 5; e.y = 6; };
 
-            short keyCode = 65, shift = 0, keyAscii = 97, button = 1;
-            float x = 10, y = 20;
-            control.KeyDown(ref keyCode, ref shift);
-            Assert.Equal(new short[] { 66, 1 }, new[] { keyCode, shift });
-            control.KeyUp(ref keyCode, ref shift);
-            Assert.Equal(new short[] { 68, 2 }, new[] { keyCode, shift });
-            control.KeyPress(ref keyAscii);
-            Assert.Equal(0, keyAscii);
-            control.MouseDown(ref button, ref shift, ref x, ref y);
-            Assert.Equal(new object[] { (short)2, (short)3, 1f, 2f }, new object[] { button, shift, x, y });
-            control.MouseMove(ref button, ref shift, ref x, ref y);
-            Assert.Equal(new object[] { (short)4, (short)5, 3f, 4f }, new object[] { button, shift, x, y });
-            control.MouseUp(ref button, ref shift, ref x, ref y);
-            Assert.Equal(new object[] { (short)6, (short)7, 5f, 6f }, new object[] { button, shift, x, y });
+            EventProviderTests.GiveInputAndCheckWhatTheHandlersLeft(control);
         }
 
         [Fact]
@@ -81,13 +68,7 @@ namespace TabControl.Tests
             tab.DrawOnActiveTabChange += (sender, e) => log.Add((sender == tab) + " DrawOnActiveTabChange " + e.lhWnd + " " + e.lhDC);
             tab.ShowHideFocus += (sender, e) => log.Add((sender == tab) + " ShowHideFocus " + e.lhWnd + " " + e.lhDC + " " + e.bIsFocused);
 
-            control.AfterCompleteInit();
-            control.Click();
-            control.DblClick();
-            control.DrawBackground(1, 2);
-            control.DrawTabs(3, 4);
-            control.DrawOnActiveTabChange(5, 6);
-            control.ShowHideFocus(7, 8, true);
+            EventProviderTests.RaiseTheEventsWithoutByRefValues(control);
 
             Assert.Equal(new[] { "True AfterCompleteInit", "True Click", "True DblClick", "True DrawBackground 1 2", "True DrawTabs 3 4", "True DrawOnActiveTabChange 5 6", "True ShowHideFocus 7 8 True" }, log);
         }

@@ -56,20 +56,7 @@ namespace TabControl.Tests
             events.MouseMove += (ref short Button, ref short Shift, ref float x, ref float y) => { Button = 4; Shift = 5; x = 3; y = 4; };
             events.MouseUp += (ref short Button, ref short Shift, ref float x, ref float y) => { Button = 6; Shift = 7; x = 5; y = 6; };
 
-            short keyCode = 65, shift = 0, keyAscii = 97, button = 1;
-            float mouseX = 10, mouseY = 20;
-            control.KeyDown(ref keyCode, ref shift);
-            Assert.Equal(new short[] { 66, 1 }, new[] { keyCode, shift });
-            control.KeyUp(ref keyCode, ref shift);
-            Assert.Equal(new short[] { 68, 2 }, new[] { keyCode, shift });
-            control.KeyPress(ref keyAscii);
-            Assert.Equal(0, keyAscii);
-            control.MouseDown(ref button, ref shift, ref mouseX, ref mouseY);
-            Assert.Equal(new object[] { (short)2, (short)3, 1f, 2f }, new object[] { button, shift, mouseX, mouseY });
-            control.MouseMove(ref button, ref shift, ref mouseX, ref mouseY);
-            Assert.Equal(new object[] { (short)4, (short)5, 3f, 4f }, new object[] { button, shift, mouseX, mouseY });
-            control.MouseUp(ref button, ref shift, ref mouseX, ref mouseY);
-            Assert.Equal(new object[] { (short)6, (short)7, 5f, 6f }, new object[] { button, shift, mouseX, mouseY });
+            GiveInputAndCheckWhatTheHandlersLeft(control);
         }
 
         [Fact]
@@ -83,13 +70,7 @@ namespace TabControl.Tests
             events.DrawOnActiveTabChange += (lhWnd, lhDC) => log.Add("DrawOnActiveTabChange " + lhWnd + " " + lhDC);
             events.ShowHideFocus += (lhWnd, lhDC, bIsFocused) => log.Add("ShowHideFocus " + lhWnd + " " + lhDC + " " + bIsFocused);
 
-            control.AfterCompleteInit();
-            control.Click();
-            control.DblClick();
-            control.DrawBackground(1, 2);
-            control.DrawTabs(3, 4);
-            control.DrawOnActiveTabChange(5, 6);
-            control.ShowHideFocus(7, 8, true);
+            RaiseTheEventsWithoutByRefValues(control);
 
             Assert.Equal(new[] { "AfterCompleteInit", "Click", "DblClick", "DrawBackground 1 2", "DrawTabs 3 4", "DrawOnActiveTabChange 5 6", "ShowHideFocus 7 8 True" }, log);
         }
@@ -161,6 +142,36 @@ namespace TabControl.Tests
 
             Assert.Throws<ArgumentException>(() => ((IDisposable)events).Dispose());
             Assert.Equal(0, control.AdvisedCount);
+        }
+
+        // Key and mouse input, checked against what the handlers of the two tests that call this set.
+        internal static void GiveInputAndCheckWhatTheHandlersLeft(XTabStandIn control)
+        {
+            short keyCode = 65, shift = 0, keyAscii = 97, button = 1;
+            float mouseX = 10, mouseY = 20;
+            control.KeyDown(ref keyCode, ref shift);
+            Assert.Equal(new short[] { 66, 1 }, new[] { keyCode, shift });
+            control.KeyUp(ref keyCode, ref shift);
+            Assert.Equal(new short[] { 68, 2 }, new[] { keyCode, shift });
+            control.KeyPress(ref keyAscii);
+            Assert.Equal(0, keyAscii);
+            control.MouseDown(ref button, ref shift, ref mouseX, ref mouseY);
+            Assert.Equal(new object[] { (short)2, (short)3, 1f, 2f }, new object[] { button, shift, mouseX, mouseY });
+            control.MouseMove(ref button, ref shift, ref mouseX, ref mouseY);
+            Assert.Equal(new object[] { (short)4, (short)5, 3f, 4f }, new object[] { button, shift, mouseX, mouseY });
+            control.MouseUp(ref button, ref shift, ref mouseX, ref mouseY);
+            Assert.Equal(new object[] { (short)6, (short)7, 5f, 6f }, new object[] { button, shift, mouseX, mouseY });
+        }
+
+        internal static void RaiseTheEventsWithoutByRefValues(XTabStandIn control)
+        {
+            control.AfterCompleteInit();
+            control.Click();
+            control.DblClick();
+            control.DrawBackground(1, 2);
+            control.DrawTabs(3, 4);
+            control.DrawOnActiveTabChange(5, 6);
+            control.ShowHideFocus(7, 8, true);
         }
     }
 }
