@@ -630,6 +630,7 @@ namespace Tab_Control {
         #region IDisposable Members
 
         public void Dispose() {
+            // The private Finalize in __XTab_EventProvider.Events.cs, not the runtime's finalizer.
             this.Finalize();
             GC.SuppressFinalize(this);
         }
