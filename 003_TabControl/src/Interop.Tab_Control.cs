@@ -125,8 +125,8 @@ namespace Tab_Control
     [
     ComImport, 
     Guid("8C26676F-C860-4F15-8207-646148C070CE"), 
-    TypeLibType((short)32), 
-    ClassInterface((short)0), 
+    TypeLibType(TypeLibTypeFlags.FControl), 
+    ClassInterface(ClassInterfaceType.None), 
     ComSourceInterfaces("Tab_Control.__XTab\0\0")
     ]
     public class XTabClass : _XTab, XTab, __XTab_Event
@@ -150,16 +150,16 @@ namespace Tab_Control
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002d)]
         public virtual extern void set_TabCount([In, Out] ref short p0);
         /// <summary>
-        /// TypeLibFunc 0x200 marks ActiveTab as the control's default member, so late-bound code
-        /// that reads the object without a member name gets this value.
+        /// TypeLibFunc FUiDefault marks ActiveTab as the member that a user interface, such as a
+        /// designer, shows first for the control.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(0x200)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
         public virtual extern short get_ActiveTab();
         /// <summary>
         /// Tab indexes are 16-bit shorts, so a managed int must be narrowed before the call, and
         /// values above 32767 cannot be passed.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(0x200)]
+        [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002c), TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
         public virtual extern void set_ActiveTab([In, Out] ref short p0);
         [MethodImpl(MethodImplOptions.InternalCall), SpecialName, DispId(0x6803002b)]
         public virtual extern Style get_TabStyle();
