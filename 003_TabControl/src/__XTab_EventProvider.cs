@@ -26,7 +26,7 @@ namespace Tab_Control {
             // If the component has no such connection point, this throws and neither field is set,
             // so the calling add fails without recording anything.
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out pCP);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             // A new list each time, since a release throws the old one away.
             m_aEventSinkHelpers = new ArrayList();
         }

@@ -32,23 +32,23 @@ namespace Tab_Control
         /// </summary>
         public int m_dwCookie;
 
-        public void BeforeTabSwitch(short NewTab, ref bool Cancel)
+        public void BeforeTabSwitch(short iNewActiveTab, ref bool bCancel)
         {
             // Null check keeps an event with no attached handler a no-op; invoking a null delegate
             // would throw back across the COM boundary into the component.
             if (this.m_BeforeTabSwitchDelegate != null)
             {
-                // Cancel is passed by reference so a handler setting it to true reaches the
-                // component, which can then refuse the switch to NewTab.
-                this.m_BeforeTabSwitchDelegate(NewTab, ref Cancel);
+                // bCancel is passed by reference so a handler setting it to true reaches the
+                // component, which can then refuse the switch to iNewActiveTab.
+                this.m_BeforeTabSwitchDelegate(iNewActiveTab, ref bCancel);
             }
         }
 
-        public void TabSwitch(short NewTab)
+        public void TabSwitch(short iLastActiveTab)
         {
             if (this.m_TabSwitchDelegate != null)
             {
-                this.m_TabSwitchDelegate(NewTab);
+                this.m_TabSwitchDelegate(iLastActiveTab);
             }
         }
 
@@ -96,29 +96,29 @@ namespace Tab_Control
             }
         }
 
-        public void MouseDown(ref short Button, ref short Shift, ref float X, ref float Y)
+        public void MouseDown(ref short Button, ref short Shift, ref float x, ref float y)
         {
             if (this.m_MouseDownDelegate != null)
             {
                 // All four arguments go by reference and any change a handler makes is handed back
                 // to the component.
-                this.m_MouseDownDelegate(ref Button, ref Shift, ref X, ref Y);
+                this.m_MouseDownDelegate(ref Button, ref Shift, ref x, ref y);
             }
         }
 
-        public void MouseMove(ref short Button, ref short Shift, ref float X, ref float Y)
+        public void MouseMove(ref short Button, ref short Shift, ref float x, ref float y)
         {
             if (this.m_MouseMoveDelegate != null)
             {
-                this.m_MouseMoveDelegate(ref Button, ref Shift, ref X, ref Y);
+                this.m_MouseMoveDelegate(ref Button, ref Shift, ref x, ref y);
             }
         }
 
-        public void MouseUp(ref short Button, ref short Shift, ref float X, ref float Y)
+        public void MouseUp(ref short Button, ref short Shift, ref float x, ref float y)
         {
             if (this.m_MouseUpDelegate != null)
             {
-                this.m_MouseUpDelegate(ref Button, ref Shift, ref X, ref Y);
+                this.m_MouseUpDelegate(ref Button, ref Shift, ref x, ref y);
             }
         }
 
@@ -130,37 +130,37 @@ namespace Tab_Control
             }
         }
 
-        public void DrawBackground(int Color1, int Color2)
+        public void DrawBackground(int lhWnd, int lhDC)
         {
             if (this.m_DrawBackgroundDelegate != null)
             {
-                this.m_DrawBackgroundDelegate(Color1, Color2);
+                this.m_DrawBackgroundDelegate(lhWnd, lhDC);
             }
         }
 
-        public void DrawTabs(int Color1, int Color2)
+        public void DrawTabs(int lhWnd, int lhDC)
         {
             if (this.m_DrawTabsDelegate != null)
             {
-                this.m_DrawTabsDelegate(Color1, Color2);
+                this.m_DrawTabsDelegate(lhWnd, lhDC);
             }
         }
 
-        public void DrawOnActiveTabChange(int Color1, int Color2)
+        public void DrawOnActiveTabChange(int lhWnd, int lhDC)
         {
             if (this.m_DrawOnActiveTabChangeDelegate != null)
             {
-                this.m_DrawOnActiveTabChangeDelegate(Color1, Color2);
+                this.m_DrawOnActiveTabChangeDelegate(lhWnd, lhDC);
             }
         }
 
-        public void ShowHideFocus(int X, int Y, bool Result)
+        public void ShowHideFocus(int lhWnd, int lhDC, bool bIsFocused)
         {
             if (this.m_ShowHideFocusDelegate != null)
             {
-                // Result is passed by value, so a handler's change to it never reaches the
+                // bIsFocused is passed by value, so a handler's change to it never reaches the
                 // component.
-                this.m_ShowHideFocusDelegate(X, Y, Result);
+                this.m_ShowHideFocusDelegate(lhWnd, lhDC, bIsFocused);
             }
         }
 
