@@ -1,7 +1,4 @@
-using System;
-using System.Windows.Forms;
 using System.Runtime.InteropServices;
-using Microsoft.Win32;
 namespace AxTab_Control
 {
     /// <summary>

@@ -1,23 +1,5 @@
 namespace AxTab_Control
 {
-	using System;
-	using System.Xml.XPath;
-	using System.Xml.Xsl;
-	using System.Xml.Serialization;
-	using System.Xml.Schema;
-	using System.Windows.Forms;
-	using AxHost = System.Windows.Forms.AxHost;
-	using Int = System.Int32;
-	using Long = System.Int64;
-	using Single = System.Single;
-	using Double = System.Double;
-	using Decimal = System.Decimal;
-	using Type = System.Type;
-	using IntPtr = System.IntPtr;
-	using DBNull = System.DBNull;
-	using Math = System.Math;
-	using C = System.Collections;
-
 	#region Events
 
 #pragma warning disable 1591
