@@ -5,8 +5,8 @@ namespace TabControl.Tests
     using Tab_Control.StandIn;
     using Xunit;
 
-    // Job 4: the control calls AxXTabEventMulticaster as its __XTab sink, advised as AxHost's
-    // CreateSink does on Windows, and AxXTab raises its events.
+    // The control calls AxXTabEventMulticaster as its __XTab sink, advised as AxHost's CreateSink
+    // does on Windows, and AxXTab raises its events.
     public class AxXTabTests
     {
         private readonly XTabStandIn control = new XTabStandIn();

@@ -7,8 +7,8 @@ namespace TabControl.Tests
     using Tab_Control.StandIn;
     using Xunit;
 
-    // Jobs 1 to 3: the control's events through __XTab_Event, with the provider that the runtime
-    // creates from its ComEventInterface attribute.
+    // The control's events through __XTab_Event, with the provider that the runtime creates from
+    // its ComEventInterface attribute: adding, removing and disposing.
     public class EventProviderTests
     {
         private readonly XTabStandIn control = new XTabStandIn();
